@@ -183,7 +183,7 @@ Public Class CReset_TOT2
     ''' </summary>
     Private Sub btn_Execute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Execute.Click
         ' Raise an writesync event, that has exactly that arguments, that ar displayed in this user control
-        RaiseEvent ReadWriteRequestedEvent(Me, New MIDETRA.DTM.PrivateFunctions.ReadWriteRequestedEventArgs(MIDETRA.DTM.PrivateFunctions.ReadWriteRequestedEventArgs.ReadWriteModes.WriteSync, m_args(2).Value))
+        RaiseEvent ReadWriteRequestedEvent(Me, New MIDETRA.DTM.PrivateFunctions.ReadWriteRequestedEventArgs(MIDETRA.DTM.PrivateFunctions.ReadWriteRequestedEventArgs.ReadWriteModes.WriteSync, m_args(PARAM_RESET_DIR_ID).Value))
     End Sub
 
 #End Region
