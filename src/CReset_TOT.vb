@@ -46,7 +46,7 @@ Public Class CReset_TOT
 
         ' A count that is not a multiple of three would make the last group read past the array.
         ' Zero arguments pass and give a panel with no rows.
-        If FunctionArguments.Length Mod 3 > 0 Then
+        If FunctionArguments.Length Mod TOT_GROUP_LEN > 0 Then
             Throw New ArgumentException("Ivalid amount of arguments are passed to this method.")
         End If
 
@@ -135,13 +135,13 @@ Public Class CReset_TOT
 
     'Handles the writing to the device - this method is asynchrone
     Private Sub ResetEvent(ByVal sender As Object, ByVal e As CCtrlResetTot.ResetEventArg)
-        ' Totalize and Reset write only the group's first argument. Preset writes args(2) followed
-        ' by args(0), in that order.
+        ' Totalize and Reset write only the group's first argument. Preset writes the preset value
+        ' followed by the function argument, in that order.
         Select Case e.ResetAction
             Case CCtrlResetTot.eResetAction.Totalize, CCtrlResetTot.eResetAction.Reset
-                Me.WriteToDevice(e.args(0))
+                Me.WriteToDevice(e.args(TOT_FUNC))
             Case CCtrlResetTot.eResetAction.Preset
-                Me.WriteToDevice(New MIDETRA.DTM.PrivateFunctions.IFunctionArgument() {e.args(2), e.args(0)})
+                Me.WriteToDevice(New MIDETRA.DTM.PrivateFunctions.IFunctionArgument() {e.args(TOT_PRESET_VALUE), e.args(TOT_FUNC)})
         End Select
     End Sub
 
