@@ -71,12 +71,11 @@ Public Class CReset_TOT
     End Sub
 
     Private Sub CreateGUI()
-        Dim tmpToggleGui As Panel = Me.pnl_HeadLine
         Dim tmpSpacePanel As Panel = New Panel
 
         ' The headline is taken out and added back last. Docking then places it topmost, above the
         ' spacer and the rows.
-        Me.Controls.Remove(tmpToggleGui)
+        Me.Controls.Remove(Me.pnl_HeadLine)
 
         Dim lngIdx As Integer
         ' The check in MyInitialize makes the count divide exactly. With zero arguments the bound
@@ -103,7 +102,7 @@ Public Class CReset_TOT
         Me.Controls.Add(tmpSpacePanel)
 
         'Restore Layout 
-        Me.Controls.Add(tmpToggleGui)
+        Me.Controls.Add(Me.pnl_HeadLine)
 
     End Sub
 
